@@ -11,7 +11,7 @@ Public Class Report
     Private Sub Report_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             Dim di As New IO.DirectoryInfo(SplashScreen.myConfiguration.Worktimer.DBpath)
-            Dim aryFi As IO.FileInfo() = di.GetFiles("*.wt1")
+            Dim aryFi As IO.FileInfo() = di.GetFiles("*.WT1")
 
             ComboBoxSelectReport.Items.Clear()
             Dim fi As IO.FileInfo
@@ -40,7 +40,7 @@ Public Class Report
 
     Private Sub ButtonSelectMonth_Click(sender As System.Object, e As System.EventArgs) Handles ButtonSelectMonth.Click
         Try
-            myReportFilename = SplashScreen.myConfiguration.Worktimer.DBpath + "\" + ComboBoxSelectReport.SelectedItem + ".wt1"
+            myReportFilename = SplashScreen.myConfiguration.Worktimer.DBpath + "\" + ComboBoxSelectReport.SelectedItem + ".WT1"
             MyReportDB.LoadDB(myReportFilename)
             DataGridViewReport.Dgv.AutoSizeColumnsMode = Windows.Forms.DataGridViewAutoSizeColumnsMode.None
             DataGridViewReport.Dgv.DataSource = (MyReportDB._MyDataSet.Tables(0))

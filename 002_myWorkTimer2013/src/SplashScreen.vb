@@ -511,7 +511,7 @@ Public NotInheritable Class SplashScreen
             myIconNumberSet.IconSizeMedium.WidthDDot = CInt(ImageSizeMedium(4))
             myIconNumberSet.IconSizeMedium.WidthSetup = CInt(ImageSizeMedium(5))
             myIconNumberSet.IconSizeMedium.WidthLegend = CInt(ImageSizeMedium(6))
-            myIconNumberSet.IconSizeMedium.WidthPlus = CInt(ImageSizeLarge(7))
+            myIconNumberSet.IconSizeMedium.WidthPlus = CInt(ImageSizeMedium(7))
 
             myIconNumberSet.IconSizeSmall.Height = CInt(ImageSizeSmall(0))
             myIconNumberSet.IconSizeSmall.WidthNumber = CInt(ImageSizeSmall(1))
@@ -520,7 +520,7 @@ Public NotInheritable Class SplashScreen
             myIconNumberSet.IconSizeSmall.WidthDDot = CInt(ImageSizeSmall(4))
             myIconNumberSet.IconSizeSmall.WidthSetup = CInt(ImageSizeSmall(5))
             myIconNumberSet.IconSizeSmall.WidthLegend = CInt(ImageSizeSmall(6))
-            myIconNumberSet.IconSizeSmall.WidthPlus = CInt(ImageSizeLarge(7))
+            myIconNumberSet.IconSizeSmall.WidthPlus = CInt(ImageSizeSmall(7))
             '***== Read Symbols ==***
             Dim ImageSymbolParts As String() = Split(CStr(My.Resources.ResourceManager.GetObject(MyName & "_SymbolPos")), ",")
             Dim myImageSymbolImportSize As String() = Split(CStr(My.Resources.ResourceManager.GetObject(MyName & "_SymbolimportSize")), ",")

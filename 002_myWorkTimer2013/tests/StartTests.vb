@@ -1,0 +1,55 @@
+Imports Microsoft.Win32
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub LoadCreatesTheMonthFileAndClosingWritesTodaysRow()
+        Dim forms = Global.myWorkTimer2013.My.MyProject.Forms
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(dir)
+        SetRegistryValue(Registry.CurrentUser, forms.MainConfig.MyRegpath, "WTDBPath", dir)
+        Dim file As String = IO.Path.Combine(dir, Now.ToString("yyyyMM") & ".WT1")
+
+        forms.SplashScreen.Show()
+        Assert.True(IO.File.Exists(file))
+        ' The work timer's first tick, 3 s after the start, takes today's start time.
+        Dim until As Date = Now.AddSeconds(3.5)
+        Do While Now < until
+            Application.DoEvents()
+        Loop
+        forms.SplashScreen.Close()
+
+        Dim db As New XMLDB
+        Assert.True(db.LoadDB(file))
+        Assert.Single(db._MyDataSet.Tables("Worktimer").Select("Date = " & db.GetIntDate(Now)))
+    End Sub
+
+    <Fact>
+    Public Sub AppliedSettingsAreReadBackFromTheRegistry()
+        Dim dlg As MainConfig = Global.myWorkTimer2013.My.MyProject.Forms.MainConfig
+        Dim cfg As New SplashScreen.WorkTimerConfig
+        dlg.ReadConfig(cfg)
+        dlg.LoadConfigDialog(cfg)
+        dlg.Show()
+        dlg.ComboBoxLayout.SelectedIndex = 2
+        dlg.ComboBoxWtTimer.SelectedIndex = 1
+        dlg.CheckBoxGenericCounterB.Checked = True
+        dlg.TextBoxCounterBName.Text = "Holiday"
+        dlg.ComboBoxBNumberFormat.SelectedIndex = 3
+        dlg.NumericUpDownPauseDefault.Value = 30
+        dlg.DateTimePickerWTDefault.Value = Today.AddHours(7).AddMinutes(45)
+        dlg.Btn_Apply.PerformClick()
+        dlg.Hide()
+
+        cfg = New SplashScreen.WorkTimerConfig
+        dlg.ReadConfig(cfg)
+        Assert.Equal(2, cfg.Layout)
+        Assert.Equal(1, cfg.Worktimer.Timer)
+        Assert.True(cfg.CounterB.Enable)
+        Assert.Equal("Holiday", cfg.CounterB.Name)
+        Assert.Equal(3, cfg.CounterB.NumberFormat)
+        Assert.Equal(30, cfg.Worktimer.PauseIntDefault)
+        Assert.Equal("07:45", cfg.Worktimer.TimeDefault.ToString("HH:mm"))
+    End Sub
+
+End Class
