@@ -31,6 +31,7 @@ Friend Class UpdateDialog
     Private myMessages As UpdateMessages
     Private myState As DialogState = DialogState.Ready
     Friend myFile As String
+    Private mySize As Long
 
     Public Sub New(updater As WebUpdater, release As Release)
         myUpdater = updater
@@ -66,9 +67,9 @@ Friend Class UpdateDialog
     Friend Sub Download()
         Dim _url As String = myRelease.SetupURL
         myFile = Path.Combine(Path.GetTempPath, WebAid.FileNameFromURL(_url))
-        Dim _size As Long = WebAid.WebFileSize(_url)
+        mySize = WebAid.WebFileSize(_url)
         LabelMessage.Text = myMessages.UpdateIsLoading
-        If _size >= 0 Then LabelMessage.Text &= " (" & WebAid.FileSizeToString(CInt(_size), 1) & ")"
+        If mySize >= 0 Then LabelMessage.Text &= " (" & WebAid.FileSizeToString(CInt(mySize), 1) & ")"
         ProgressBarDownload.Visible = True
         ButtonStart.Enabled = False
         myState = DialogState.Loading
@@ -83,7 +84,8 @@ Friend Class UpdateDialog
     Private Sub myClient_DownloadFileCompleted(sender As Object, e As AsyncCompletedEventArgs) Handles myClient.DownloadFileCompleted
         If e.Cancelled Then
             LabelMessage.Text = myMessages.DownloadCanceledByUser
-        ElseIf e.Error IsNot Nothing Then
+        ElseIf e.Error IsNot Nothing OrElse (mySize >= 0 AndAlso New FileInfo(myFile).Length <> mySize) Then
+            ' Mono reports a connection lost mid-file as success; the length tells.
             LabelMessage.Text = myMessages.DownloadCanceled
         Else
             ProgressBarDownload.Value = 100

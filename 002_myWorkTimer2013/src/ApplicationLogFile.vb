@@ -33,10 +33,11 @@ Public Class ApplicationLogFile
     End Sub
 
     Public Sub WriteToLog(ByVal ex As Exception, ByVal Category As String)
-        ' Logging must never throw into the Catch block that called it.
+        ' Logging must never throw into the Catch block that called it. A message over several
+        ' lines is joined, so each call stays one line.
         Try
             If Not Saveit Then Exit Sub
-            Dim myLine As String = FormatDateTime(Now, myDateFormat).PadRight(DateWidth) & " " & Category.PadRight(CategoryWidth) & " " & ex.Message
+            Dim myLine As String = FormatDateTime(Now, myDateFormat).PadRight(DateWidth) & " " & Category.PadRight(CategoryWidth) & " " & ex.Message.Replace(vbCr, "").Replace(vbLf, " ")
             IO.Directory.CreateDirectory(myLogPath)
             IO.File.AppendAllText(IO.Path.Combine(myLogPath, Now.ToString("yyyyMMdd") & ".log"), myLine & Environment.NewLine)
         Catch

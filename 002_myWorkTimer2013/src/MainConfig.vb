@@ -20,7 +20,7 @@ Public Class MainConfig
     End Sub
 
     Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
         ' The form is only hidden, so the same instance is reused. Reloading from the shared
         ' configuration discards unsaved edits before it is shown again.
         LoadConfigDialog(SplashScreen.myConfiguration)
@@ -32,7 +32,7 @@ Public Class MainConfig
             ' SaveApplyDialog catches and logs its own exceptions, so the dialog is hidden even
             ' when saving fails.
             SaveApplyDialog()
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             SplashScreen.log.WriteToLog(ex, "Btn_OK_Click")
         End Try

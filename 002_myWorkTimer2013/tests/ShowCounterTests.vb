@@ -59,24 +59,6 @@ Public Class ShowCounterTests
         cfg.Layout = 0
         counter.DrawShowCounter(cfg)
         counter.Show()
-        counter.PictureBoxWTNumber05.Image = CType(Global.myWorkTimer2013.My.Resources.ResourceManager.GetObject("DigitButton"), Drawing.Image)
-        counter.PictureBoxWTNumber04.Image = New Drawing.Bitmap(CType(Global.myWorkTimer2013.My.Resources.ResourceManager.GetObject("DigitButton"), Drawing.Image))
-        counter.PictureBoxWTNumber03.Image = splash.myIconSets(0).Red.Number1
-        counter.PictureBoxWTNumber02.Image = CType(Global.myWorkTimer2013.My.Resources.ResourceManager.GetObject("DigitRed"), Drawing.Image)
-        counter.PictureBoxWTNumber01.Image = splash.myIconSets(0).SetupButton
-        counter.PictureBoxSetup.Image = counter.PictureBoxWTNumber05.Image
-        counter.PictureBoxSetup.BackColor = Drawing.Color.Blue : counter.BackColor = Drawing.Color.Magenta
-        Dim pb As New PictureBox : pb.Image = splash.myIconSets(0).Red.Number1 : pb.SetBounds(counter.PictureBoxSetup.Left - 20, 0, 20, 20) : counter.Controls.Add(pb) : pb.BringToFront()
-        Dim pb2 As New PictureBox : pb2.Image = splash.myIconSets(0).Red.Number1 : pb2.SetBounds(counter.PictureBoxSetup.Left - 20, 20, 20, 20) : counter.PanelCounterA.Controls.Add(pb2) : pb2.BringToFront()
-        Dim pb3 As New PictureBox : pb3.BackColor = Drawing.Color.White : pb3.Image = splash.myIconSets(0).Red.Number1 : pb3.SetBounds(counter.PictureBoxSetup.Left + 20, 20, 20, 20) : counter.Controls.Add(pb3) : pb3.BringToFront()
-        Console.WriteLine("setup " & counter.PictureBoxSetup.SizeMode.ToString() & (counter.PictureBoxSetup.Image Is Nothing) & counter.PictureBoxSetup.Enabled & counter.PictureBoxSetup.Padding.ToString() & counter.PictureBoxSetup.ClientRectangle.ToString() & counter.PictureBoxSetup.Visible & counter.PictureBoxSetup.IsHandleCreated & counter.PictureBoxSetup.Parent.Name & counter.Controls.GetChildIndex(counter.PictureBoxSetup))
-        counter.SetDesktopLocation(100, 100)
-        For k = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(50) : Next
-        Dim scr As New Drawing.Bitmap(400, 100)
-        Using gr = Drawing.Graphics.FromImage(scr)
-            gr.CopyFromScreen(100, 100, 0, 0, New Drawing.Size(400, 100))
-        End Using
-        scr.Save("/tmp/sc/testshot.png")
         Assert.True(counter.PanelWorktimer.Visible)
         Assert.True(counter.PanelCounterA.Visible)
         Assert.False(counter.PanelCounterB.Visible)
@@ -89,13 +71,6 @@ Public Class ShowCounterTests
         counter.Hide()
         Assert.Equal(2 * wide.Height, tall.Height)
         Assert.True(tall.Width < wide.Width)
-        Assert.NotNull(counter.PictureBoxSetup.Image)
-        Dim bmp As New Drawing.Bitmap(40, 40)
-        Using gr = Drawing.Graphics.FromImage(bmp)
-            gr.DrawImage(counter.PictureBoxSetup.Image, 0, 0)
-        End Using
-        Console.WriteLine("drawn " & bmp.GetPixel(2, 2).ToString() & " fmt " & counter.PictureBoxSetup.Image.PixelFormat.ToString() & " res " & counter.PictureBoxSetup.Image.HorizontalResolution & " raw " & counter.PictureBoxSetup.Image.RawFormat.ToString())
-        Console.WriteLine(counter.PictureBoxSetup.Bounds.ToString() & CType(counter.PictureBoxSetup.Image, Drawing.Bitmap).GetPixel(2, 2).ToString() & counter.PictureBoxSetup.Visible)
     End Sub
 
 End Class
