@@ -1,6 +1,6 @@
 Imports Microsoft.Win32
 
-Public Class StartTests
+Public Class ProgramTests
 
     <Fact>
     Public Sub LoadCreatesTheMonthFileAndClosingWritesTodaysRow()
@@ -50,6 +50,34 @@ Public Class StartTests
         Assert.Equal(3, cfg.CounterB.NumberFormat)
         Assert.Equal(30, cfg.Worktimer.PauseIntDefault)
         Assert.Equal("07:45", cfg.Worktimer.TimeDefault.ToString("HH:mm"))
+    End Sub
+
+    <Fact>
+    Public Sub ReportListsAndLoadsTheMonthFileTheProgramWrites()
+        Dim forms = Global.myWorkTimer2013.My.MyProject.Forms
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(dir)
+        Dim db As New XMLDB
+        db.CreateDB(IO.Path.Combine(dir, Now.ToString("yyyyMM") & ".WT1"))
+        db.Add(Today.AddHours(8), Today.AddHours(17), 30, Today.AddHours(8), "report")
+        db.Save()
+        forms.SplashScreen.myConfiguration.Worktimer.DBpath = dir
+
+        forms.Report.Show()
+        Assert.Equal(Now.ToString("yyyyMM"), forms.Report.ComboBoxSelectReport.SelectedItem)
+        forms.Report.ButtonSelectMonth.PerformClick()
+        Dim description As Object = forms.Report.DataGridViewReport.Dgv.Rows(0).Cells("Description").Value
+        forms.Report.Close()
+        Assert.Equal("report", description)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheVersionFromTheAssembly()
+        Dim about As AboutBox = Global.myWorkTimer2013.My.MyProject.Forms.AboutBox
+        about.Show()
+        Dim version As String = about.LabelVersion.Text
+        about.Close()
+        Assert.Equal("Version 1.0.0.0", version)
     End Sub
 
 End Class
