@@ -511,9 +511,8 @@ Public Class MainConfig
 
         Try
 
-            ' Registry value names are case-insensitive, so AlwaysOntop reads the value
-            ' SaveAlwaysOntop writes as AlwaysOnTop. A missing or unparsable value gives False.
-            getAlwaysOnTop = Convert.ToBoolean(GetRegistryValue(Registry.CurrentUser, MyRegpath, "AlwaysOntop", "False"))
+            ' A missing or unparsable value gives False.
+            getAlwaysOnTop = Convert.ToBoolean(GetRegistryValue(Registry.CurrentUser, MyRegpath, "AlwaysOnTop", "False"))
         Catch ex As Exception
             getAlwaysOnTop = False
             SplashScreen.log.WriteToLog(ex, "setAlwaysOnTop")

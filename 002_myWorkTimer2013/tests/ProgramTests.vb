@@ -80,4 +80,57 @@ Public Class ProgramTests
         Assert.Equal("Version 1.0.0.0", version)
     End Sub
 
+    <Fact>
+    Public Sub AlwaysOnTopTogglesAndResetCentresTheCounter()
+        Dim forms = Global.myWorkTimer2013.My.MyProject.Forms
+        forms.ShowCounter.Show()
+        forms.SplashScreen.AlwaysOnTopToolStripMenuItem.PerformClick()
+        Dim onTop As Boolean() = {forms.ShowCounter.TopMost, forms.MainConfig.getAlwaysOnTop}
+        forms.SplashScreen.AlwaysOnTopToolStripMenuItem.PerformClick()
+        Dim offTop As Boolean() = {forms.ShowCounter.TopMost, forms.MainConfig.getAlwaysOnTop}
+        forms.ShowCounter.Location = New Drawing.Point(0, 0)
+        forms.SplashScreen.ToolStripMenuItemResetDisplayPos.PerformClick()
+        Dim centre As Drawing.Point = forms.ShowCounter.Location + New Drawing.Size(forms.ShowCounter.Width \ 2, forms.ShowCounter.Height \ 2)
+        forms.ShowCounter.Hide()
+
+        Assert.Equal({True, True}, onTop)
+        Assert.Equal({False, False}, offTop)
+        Dim screen As Drawing.Rectangle = Windows.Forms.Screen.PrimaryScreen.Bounds
+        Assert.InRange(centre.X, screen.Width \ 2 - 1, screen.Width \ 2 + 1)
+        Assert.InRange(centre.Y, screen.Height \ 2 - 1, screen.Height \ 2 + 1)
+    End Sub
+
+    ' The click opens AskTime with ShowDialog; a timer answers it from inside the dialog's loop.
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub EditStartTimeTakesTheTimeOnlyOnOK(ok As Boolean)
+        Dim splash As SplashScreen = Global.myWorkTimer2013.My.MyProject.Forms.SplashScreen
+        Dim before As Date = Today.AddHours(6).AddMinutes(10)
+        splash.myConfiguration.Worktimer.CurrentStartTime = before
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms
+                                        Dim ask As AskTime = TryCast(f, AskTime)
+                                        If ask IsNot Nothing Then
+                                            answer.Stop()
+                                            ask.DateTimePickerTime.Value = Today.AddHours(7).AddMinutes(30)
+                                            If ok Then ask.OK_Button.PerformClick() Else ask.Cancel_Button.PerformClick()
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+        answer.Start()
+        splash.EditStartTimeToolStripMenuItem.PerformClick()
+        answer.Dispose()
+
+        Dim wt As SplashScreen.myWorkTimer = splash.myConfiguration.Worktimer
+        If ok Then
+            Assert.Equal(Today.AddHours(7).AddMinutes(30), wt.CurrentStartTime)
+            Assert.Equal(Today.AddHours(7).AddMinutes(30), wt.StartDateManual)
+        Else
+            Assert.Equal(before, wt.CurrentStartTime)
+        End If
+    End Sub
+
 End Class

@@ -73,4 +73,37 @@ Public Class ShowCounterTests
         Assert.True(tall.Width < wide.Width)
     End Sub
 
+    ' No tray under Xvfb: the set-up button is the way to the menu.
+    <Fact>
+    Public Sub SetupButtonOpensTheMenu()
+        counter.Show()
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(counter.PictureBoxSetup, {EventArgs.Empty})
+        Dim shown As Boolean = splash.NotiyIconContextMenuStrip.Visible
+        splash.NotiyIconContextMenuStrip.Close()
+        counter.Hide()
+        Assert.True(shown)
+    End Sub
+
+    <Fact>
+    Public Sub DragMovesTheCounterAndSavesItsPosition()
+        Dim raise = Sub(name As String, e As MouseEventArgs) GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(counter, {e})
+        Dim press As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
+        counter.Show()
+        counter.Location = New Drawing.Point(100, 80)
+        Application.DoEvents()
+        Cursor.Position = counter.Location + New Drawing.Size(5, 5)
+        raise("OnMouseDown", press)
+        Cursor.Position = counter.Location + New Drawing.Size(45, 35)
+        raise("OnMouseMove", press)
+        raise("OnMouseUp", press)
+        Dim moved As Drawing.Point = counter.DesktopLocation
+        counter.Location = New Drawing.Point(0, 0)
+        Global.myWorkTimer2013.My.MyProject.Forms.MainConfig.SetPosCounter()
+        Dim restored As Drawing.Point = counter.DesktopLocation
+        counter.Hide()
+
+        Assert.Equal(New Drawing.Point(140, 110), moved)
+        Assert.Equal(moved, restored)
+    End Sub
+
 End Class
