@@ -73,11 +73,16 @@ Public Class ShowCounterTests
         Assert.True(tall.Width < wide.Width)
     End Sub
 
+    ' Raises a control's own event as a user's click or mouse action does.
+    Private Shared Sub Raise(target As Control, name As String, e As EventArgs)
+        GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {e})
+    End Sub
+
     ' No tray under Xvfb: the set-up button is the way to the menu.
     <Fact>
     Public Sub SetupButtonOpensTheMenu()
         counter.Show()
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(counter.PictureBoxSetup, {EventArgs.Empty})
+        Raise(counter.PictureBoxSetup, "OnClick", EventArgs.Empty)
         Dim shown As Boolean = splash.NotiyIconContextMenuStrip.Visible
         splash.NotiyIconContextMenuStrip.Close()
         counter.Hide()
@@ -86,16 +91,15 @@ Public Class ShowCounterTests
 
     <Fact>
     Public Sub DragMovesTheCounterAndSavesItsPosition()
-        Dim raise = Sub(name As String, e As MouseEventArgs) GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(counter, {e})
         Dim press As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
         counter.Show()
         counter.Location = New Drawing.Point(100, 80)
         Application.DoEvents()
         Cursor.Position = counter.Location + New Drawing.Size(5, 5)
-        raise("OnMouseDown", press)
+        Raise(counter, "OnMouseDown", press)
         Cursor.Position = counter.Location + New Drawing.Size(45, 35)
-        raise("OnMouseMove", press)
-        raise("OnMouseUp", press)
+        Raise(counter, "OnMouseMove", press)
+        Raise(counter, "OnMouseUp", press)
         Dim moved As Drawing.Point = counter.DesktopLocation
         counter.Location = New Drawing.Point(0, 0)
         Global.myWorkTimer2013.My.MyProject.Forms.MainConfig.SetPosCounter()
