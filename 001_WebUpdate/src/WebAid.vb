@@ -79,14 +79,15 @@ Public Class WebAid
         _request.Proxy = WebRequest.GetSystemWebProxy
         _request.Proxy.Credentials = CredentialCache.DefaultCredentials
         _request.Method = "GET"
-        Dim _response As WebResponse = _request.GetResponse()
-        Dim _reader As New StreamReader(_response.GetResponseStream())
-        Dim _erg As String = _reader.ReadToEnd()
+        Using _response As WebResponse = _request.GetResponse()
+            Dim _reader As New StreamReader(_response.GetResponseStream())
+            Dim _erg As String = _reader.ReadToEnd()
 
-        _reader.Close()
-        _response.Close()
+            _reader.Close()
+            _response.Close()
 
-        Return _erg
+            Return _erg
+        End Using
     End Function
 
     ''' <summary>
