@@ -92,9 +92,8 @@ Public Class DGVFooter
                 End If
             Case CollectionChangeAction.Remove
                 dgc = TryCast(e.Element, DataGridViewColumn)
-                ' The lookup is by column name, so it finds the footer column only when the head
-                ' column's DataPropertyName equals its Name.
-                col = dgvFoot.Columns(dgc.DataPropertyName)
+                ' The footer column has the head column's Name.
+                col = dgvFoot.Columns(dgc.Name)
                 dgvFoot.Columns.Remove(col)
             Case Else
                 dgvFoot.Invalidate() 'Refresh headers
@@ -161,16 +160,16 @@ Public Class DGVFooter
     End Sub
 
     Private Sub dgvHead_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgvHead.CellValueChanged
-        If dgvHead.Columns(e.ColumnIndex).ValueType Is GetType(Integer) OrElse dgvHead.Columns(e.ColumnIndex).ValueType Is GetType(Integer) Then
+        If dgvHead.Columns(e.ColumnIndex).ValueType Is GetType(Integer) OrElse dgvHead.Columns(e.ColumnIndex).ValueType Is GetType(Decimal) OrElse dgvHead.Columns(e.ColumnIndex).ValueType Is GetType(String) Then
             AlleZellenInFooterAddieren(e.ColumnIndex)
         End If
 
     End Sub
 
     Private Sub dgvHead_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles dgvHead.ColumnWidthChanged
-        ' Same name rule as on removal; the footer has resizing switched off and follows the
+        ' Found by Name as on removal; the footer has resizing switched off and follows the
         ' head's widths.
-        dgvFoot.Columns(e.Column.DataPropertyName).Width = e.Column.Width
+        dgvFoot.Columns(e.Column.Name).Width = e.Column.Width
     End Sub
 
     Private Sub dgvHead_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles dgvHead.DataBindingComplete
@@ -192,10 +191,9 @@ Public Class DGVFooter
 
         Try
             Dim typeheader As Type = dgvHead.Columns(columnIndex).ValueType
-            ' Or evaluates both sides, so CalcHeaderInt must be set, even to an empty array.
-            ' Contains on Nothing throws into the outer Catch and no total is written. With
-            ' CalcOnylAllowed False, every Integer and Decimal column is totalled.
-            If _CalcHeaderInt.Contains(dgvHead.Columns(columnIndex).Name) Or Not _CalcOnylAllowed Then
+            ' A header list left at Nothing names no column. With CalcOnylAllowed False, every
+            ' Integer and Decimal column is totalled.
+            If (_CalcHeaderInt IsNot Nothing AndAlso _CalcHeaderInt.Contains(dgvHead.Columns(columnIndex).Name)) OrElse Not _CalcOnylAllowed Then
                 Try
                     If typeheader Is GetType(Integer) Then
                         Dim gesamt As Integer = 0
@@ -236,7 +234,7 @@ Public Class DGVFooter
             End If
 
 
-            If _CalcHeaderStringHourMinutes.Contains(dgvHead.Columns(columnIndex).Name) Then
+            If _CalcHeaderStringHourMinutes IsNot Nothing AndAlso _CalcHeaderStringHourMinutes.Contains(dgvHead.Columns(columnIndex).Name) Then
                 Try
                     If typeheader Is GetType(String) Then
                         ' Nothing here is TimeSpan.Zero, the starting total.
@@ -264,10 +262,9 @@ Public Class DGVFooter
                         Next
 
                         ' Hours are Days*24 + Hours, so totals past a day keep counting. For
-                        ' example, 20:30 + 5:45 is 1 day 2:15 and shows as "26:15". Math.Abs is
-                        ' there because a negative span also has negative Minutes, so -1:30 shows
-                        ' as "-1:30".
-                        dgvFoot.Item(columnIndex, firstRow).Value = (hour.Days * 24 + hour.Hours).ToString & ":" & Math.Abs(hour.Minutes).ToString("00")
+                        ' example, 20:30 + 5:45 is 1 day 2:15 and shows as "26:15". A negative
+                        ' span gets one "-" in front, so -0:30 shows as "-0:30".
+                        dgvFoot.Item(columnIndex, firstRow).Value = If(hour < TimeSpan.Zero, "-", "") & Math.Abs(hour.Days * 24 + hour.Hours).ToString & ":" & Math.Abs(hour.Minutes).ToString("00")
 
                         Exit Sub
                     End If

@@ -170,6 +170,8 @@ Module ModulePublic
             Dim Src1 As New Rectangle(FromSourceX, 0, ToDestWidth, ImageHeight)
             Dim Dst As New Rectangle(0, 0, ToDestWidth, ImageHeight)
             GraIMG2.DrawImage(SourceImg, Dst, Src1, GraphicsUnit.Pixel)
+            GraIMG2.Dispose()
+            SourceImg.Dispose()
             Return DestImg
         Catch ex As Exception
             ' On failure the whole source image is returned, not a crop.

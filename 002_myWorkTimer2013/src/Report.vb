@@ -99,7 +99,7 @@ Public Class Report
 
 
     Private Sub DataGridViewReport_DGV_CellValidating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DataGridViewReport.DGV_CellValidating
-        Dim timeformat As String = "^[0-9][0-9]:[0-9][0-9]$"
+        Dim timeformat As String = "^([01][0-9]|2[0-3]):[0-5][0-9]$"
         Dim myPause As Integer
         Try
             ' Clear the row's error first so an old message cannot keep the save button disabled.
@@ -121,8 +121,8 @@ Public Class Report
             Dim timeregex As Regex
             If e.ColumnIndex = 1 Then
                 timeregex = New Regex(timeformat)
-                ' The pattern checks only the shape of the text; a value it accepts but Date.Parse
-                ' rejects fails inside CalcTimeUpdate and leaves the totals as they were.
+                ' The pattern takes only times from 00:00 to 23:59, so Date.Parse in CalcTimeUpdate
+                ' accepts every value it lets through.
                 If timeregex.IsMatch(e.FormattedValue.ToString) Then
                     CalcTimeUpdate(DataGridViewReport.Dgv.Rows(e.RowIndex), e.FormattedValue.ToString, DataGridViewReport.Dgv.Rows(e.RowIndex).Cells(2).Value.ToString, DataGridViewReport.Dgv.Rows(e.RowIndex).Cells(3).Value.ToString, SplashScreen.myConfiguration.Worktimer.TimeDefault)
                 Else
@@ -173,7 +173,7 @@ Public Class Report
             myRow.Cells("CalcTime").Value = (myTime.Hours.ToString("00") + ":" + System.Math.Abs(myTime.Minutes).ToString("00"))
             ' Decimal hours use minutes divided by 60, so 45 minutes adds 0.75.
             myRow.Cells("CalcTimeDec").Value = (myTime.Hours + (myTime.Minutes / 60)).ToString("00.00")
-            myRow.Cells("AddTime").Value = (addTime.Hours.ToString("00") + ":" + System.Math.Abs(addTime.Minutes).ToString("00"))
+            myRow.Cells("AddTime").Value = (If(addTime < TimeSpan.Zero, "-", "") + System.Math.Abs(addTime.Hours).ToString("00") + ":" + System.Math.Abs(addTime.Minutes).ToString("00"))
             myRow.Cells("AddTimeDec").Value = (addTime.Hours + (addTime.Minutes / 60)).ToString("00.00")
 
         Catch ex As Exception

@@ -1171,6 +1171,7 @@ Public NotInheritable Class SplashScreen
             myAskTime.ShowDialog()
             myConfiguration.Worktimer.CurrentStartTime = FixDateTimeReg(myAskTime.Time)
             myConfiguration.Worktimer.StartDateManual = FixDateTimeReg(myAskTime.Time)
+            myAskTime.Dispose()
         Catch ex As Exception
             log.WriteToLog(ex, "EditStartTimeToolStripMenuItem_Click")
         End Try

@@ -114,7 +114,7 @@ Public Class XMLDB
                 row.Item("CalcTime") = timeCalc.Hours.ToString("00") + ":" + timeCalc.Minutes.ToString("00")
                 ' Minutes are turned into decimal hours. Example: 08:15 becomes "08.25".
                 row.Item("CalcTimeDec") = (timeCalc.Hours + timeCalc.Minutes / 60).ToString("00.00")
-                row.Item("AddTime") = timeDiff.Hours.ToString("00") + ":" + Math.Abs(timeDiff.Minutes).ToString("00")
+                row.Item("AddTime") = If(timeDiff < TimeSpan.Zero, "-", "") + Math.Abs(timeDiff.Hours).ToString("00") + ":" + Math.Abs(timeDiff.Minutes).ToString("00")
                 ' Example: 08:45 against an 08:00 default gives "00:45" and "00.75".
                 row.Item("AddTimeDec") = (timeDiff.Hours + timeDiff.Minutes / 60).ToString("00.00")
                 row.Item("Description") = myDescription
@@ -133,7 +133,7 @@ Public Class XMLDB
                     mypause.ToString,
                     timeCalc.Hours.ToString("00") + ":" + timeCalc.Minutes.ToString("00"),
                     (timeCalc.Hours + timeCalc.Minutes / 60).ToString("00.00"),
-                    timeDiff.Hours.ToString("00") + ":" + Math.Abs(timeDiff.Minutes).ToString("00"),
+                    If(timeDiff < TimeSpan.Zero, "-", "") + Math.Abs(timeDiff.Hours).ToString("00") + ":" + Math.Abs(timeDiff.Minutes).ToString("00"),
                     (timeDiff.Hours + timeDiff.Minutes / 60).ToString("00.00"),
                     myDescription)
                 End If

@@ -52,23 +52,42 @@ Public Class ProgramTests
         Assert.Equal("07:45", cfg.Worktimer.TimeDefault.ToString("HH:mm"))
     End Sub
 
+    ' 08:00 to 17:00 against a 09:00 day: 30 minutes short with a 30 minute pause, 15 with 15, 45 with 45.
     <Fact>
-    Public Sub ReportListsAndLoadsTheMonthFileTheProgramWrites()
+    Public Sub ReportListsLoadsAndRecalculatesTheMonthFileTheProgramWrites()
         Dim forms = Global.myWorkTimer2013.My.MyProject.Forms
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(dir)
         Dim db As New XMLDB
         db.CreateDB(IO.Path.Combine(dir, Now.ToString("yyyyMM") & ".WT1"))
-        db.Add(Today.AddHours(8), Today.AddHours(17), 30, Today.AddHours(8), "report")
+        db.Add(Today.AddHours(8), Today.AddHours(17), 30, Today.AddHours(9), "report")
+        Dim row As Data.DataRow = db._MyDataSet.Tables("Worktimer").Rows(0)
+        Dim added As Object() = {row("AddTime"), row("AddTimeDec")}
+        db.Add(Today.AddHours(8), Today.AddHours(17), 15, Today.AddHours(9), "report")
+        Dim updated As Object = row("AddTime")
         db.Save()
         forms.SplashScreen.myConfiguration.Worktimer.DBpath = dir
+        forms.SplashScreen.myConfiguration.Worktimer.TimeDefault = Today.AddHours(9)
 
         forms.Report.Show()
         Assert.Equal(Now.ToString("yyyyMM"), forms.Report.ComboBoxSelectReport.SelectedItem)
         forms.Report.ButtonSelectMonth.PerformClick()
-        Dim description As Object = forms.Report.DataGridViewReport.Dgv.Rows(0).Cells("Description").Value
+        Dim grid As DataGridView = forms.Report.DataGridViewReport.Dgv
+        Dim description As Object = grid.Rows(0).Cells("Description").Value
+        grid.CurrentCell = grid.Rows(0).Cells("Pause")
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = "45"
+        grid.EndEdit()
+        Dim edited As Object() = {grid.Rows(0).Cells("CalcTime").Value, grid.Rows(0).Cells("AddTime").Value}
+        Dim foot As DataGridView = forms.Report.DataGridViewReport.Controls.OfType(Of DataGridView)().First(Function(g) g IsNot grid)
+        Dim total As Object = foot.Rows(0).Cells("CalcTime").Value
         forms.Report.Close()
+
         Assert.Equal("report", description)
+        Assert.Equal(New Object() {"-00:30", (-0.5).ToString("00.00")}, added)
+        Assert.Equal("-00:15", updated)
+        Assert.Equal(New Object() {"08:15", "-00:45"}, edited)
+        Assert.Equal("8:15", total)
     End Sub
 
     <Fact>
