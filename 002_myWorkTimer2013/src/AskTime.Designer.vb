@@ -26,7 +26,7 @@ Partial Class AskTime
         Me.OK_Button = New System.Windows.Forms.Button()
         Me.Cancel_Button = New System.Windows.Forms.Button()
         Me.DateTimePickerTime = New System.Windows.Forms.DateTimePicker()
-        Me.TextBoxTitle = New System.Windows.Forms.TextBox()
+        Me.TextBoxNote = New System.Windows.Forms.TextBox()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -77,15 +77,15 @@ Partial Class AskTime
         Me.DateTimePickerTime.TabIndex = 13
         Me.DateTimePickerTime.Value = New Date(2013, 7, 18, 5, 30, 0, 0)
         '
-        'TextBoxTitle
+        'TextBoxNote
         '
-        Me.TextBoxTitle.Location = New System.Drawing.Point(2, 5)
-        Me.TextBoxTitle.Multiline = True
-        Me.TextBoxTitle.Name = "TextBoxTitle"
-        Me.TextBoxTitle.ReadOnly = True
-        Me.TextBoxTitle.Size = New System.Drawing.Size(251, 75)
-        Me.TextBoxTitle.TabIndex = 15
-        Me.TextBoxTitle.Text = "This is a test"
+        Me.TextBoxNote.Location = New System.Drawing.Point(2, 5)
+        Me.TextBoxNote.Multiline = True
+        Me.TextBoxNote.Name = "TextBoxNote"
+        Me.TextBoxNote.ReadOnly = True
+        Me.TextBoxNote.Size = New System.Drawing.Size(251, 75)
+        Me.TextBoxNote.TabIndex = 15
+        Me.TextBoxNote.Text = "This is a test"
         '
         'AskTime
         '
@@ -94,7 +94,7 @@ Partial Class AskTime
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Cancel_Button
         Me.ClientSize = New System.Drawing.Size(433, 83)
-        Me.Controls.Add(Me.TextBoxTitle)
+        Me.Controls.Add(Me.TextBoxNote)
         Me.Controls.Add(Me.DateTimePickerTime)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -113,6 +113,6 @@ Partial Class AskTime
     Friend WithEvents OK_Button As System.Windows.Forms.Button
     Friend WithEvents Cancel_Button As System.Windows.Forms.Button
     Friend WithEvents DateTimePickerTime As System.Windows.Forms.DateTimePicker
-    Friend WithEvents TextBoxTitle As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxNote As System.Windows.Forms.TextBox
 
 End Class

@@ -47,7 +47,7 @@ Public Class AskTime
 
         ' Add any initialization after the InitializeComponent() call.
         _NoteText = myText
-        ' The title becomes the window caption, and the note goes into TextBoxTitle.
+        ' The title becomes the window caption, and the note goes into TextBoxNote.
         _Titel = myTitel
 
         _UpdateTitle(_Titel)
@@ -68,7 +68,7 @@ Public Class AskTime
         Me.Text = Mytitle
     End Sub
     Private Sub _UpdateText(MyText As String)
-        TextBoxTitle.Text = MyText
+        TextBoxNote.Text = MyText
 
     End Sub
     Private Sub _Settime(Mytime As DateTime)

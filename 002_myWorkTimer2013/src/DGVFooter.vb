@@ -53,7 +53,7 @@ Public Class DGVFooter
     ''' </summary>
     <Category("DGVFooter")> _
     <Description("get or set if Calculation should be depending on selected Headers.")> _
-    Public Property CalcOnylAllowed As Boolean = False
+    Public Property CalcOnlyAllowed As Boolean = False
 
     ''' <summary>
     ''' The footer holds one row, and every total goes into it.
@@ -191,9 +191,9 @@ Public Class DGVFooter
 
         Try
             Dim typeheader As Type = dgvHead.Columns(columnIndex).ValueType
-            ' A header list left at Nothing names no column. With CalcOnylAllowed False, every
+            ' A header list left at Nothing names no column. With CalcOnlyAllowed False, every
             ' Integer and Decimal column is totalled.
-            If (_CalcHeaderInt IsNot Nothing AndAlso _CalcHeaderInt.Contains(dgvHead.Columns(columnIndex).Name)) OrElse Not _CalcOnylAllowed Then
+            If (CalcHeaderInt IsNot Nothing AndAlso CalcHeaderInt.Contains(dgvHead.Columns(columnIndex).Name)) OrElse Not CalcOnlyAllowed Then
                 Try
                     If typeheader Is GetType(Integer) Then
                         Dim gesamt As Integer = 0
@@ -234,7 +234,7 @@ Public Class DGVFooter
             End If
 
 
-            If _CalcHeaderStringHourMinutes IsNot Nothing AndAlso _CalcHeaderStringHourMinutes.Contains(dgvHead.Columns(columnIndex).Name) Then
+            If CalcHeaderStringHourMinutes IsNot Nothing AndAlso CalcHeaderStringHourMinutes.Contains(dgvHead.Columns(columnIndex).Name) Then
                 Try
                     If typeheader Is GetType(String) Then
                         ' Nothing here is TimeSpan.Zero, the starting total.
@@ -275,7 +275,7 @@ Public Class DGVFooter
                 End Try
             End If
 
-            If _CalcHeaderStringHourMinutesDec.Contains(dgvHead.Columns(columnIndex).Name) Then
+            If CalcHeaderStringHourMinutesDec.Contains(dgvHead.Columns(columnIndex).Name) Then
                 Try
                     If typeheader Is GetType(String) Then
                         Dim time As Double = Nothing

@@ -73,7 +73,7 @@ Partial Class Report
         Me.DataGridViewReport.CalcHeaderInt = New String(-1) {}
         Me.DataGridViewReport.CalcHeaderStringHourMinutes = New String() {"CalcTime", "AddTime"}
         Me.DataGridViewReport.CalcHeaderStringHourMinutesDec = New String() {"CalcTimeDec", "AddTimeDec"}
-        Me.DataGridViewReport.CalcOnylAllowed = True
+        Me.DataGridViewReport.CalcOnlyAllowed = True
         Me.DataGridViewReport.Name = "DataGridViewReport"
         Me.DataGridViewReport.Summary = "Sum"
         '

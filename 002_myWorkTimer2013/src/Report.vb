@@ -21,8 +21,8 @@ Public Class Report
 
             ' Preselect the file for the current month; if there is none, nothing is selected.
             For i As Integer = 0 To ComboBoxSelectReport.Items.Count - 1
-                Dim xxx As String = ComboBoxSelectReport.Items(i).ToString
-                If xxx = ((Now.Year.ToString) & Now.Month.ToString("00")) Then
+                Dim myItemMonth As String = ComboBoxSelectReport.Items(i).ToString
+                If myItemMonth = ((Now.Year.ToString) & Now.Month.ToString("00")) Then
                     ComboBoxSelectReport.SelectedIndex = i
                     Exit For
                 End If
@@ -71,8 +71,8 @@ Public Class Report
             MyReportDB.Save()
             ' Same key as the file names: four-digit year plus the month padded to two digits, so
             ' month 3 becomes "03".
-            Dim xxx As String = (Now.Year.ToString) & Now.Month.ToString("00")
-            If xxx = myReportMonth Then
+            Dim myCurrentMonth As String = (Now.Year.ToString) & Now.Month.ToString("00")
+            If myCurrentMonth = myReportMonth Then
                 SplashScreen.MyDB = MyReportDB
             End If
         Catch ex As Exception

@@ -283,7 +283,7 @@ Public Class ShowCounter
     'same menu as the tray icon, which is not shown everywhere
     Private Sub PictureBoxSetup_Click(sender As Object, e As EventArgs) Handles PictureBoxSetup.Click
         Try
-            SplashScreen.NotiyIconContextMenuStrip.Show(Control.MousePosition)
+            SplashScreen.NotifyIconContextMenuStrip.Show(Control.MousePosition)
         Catch ex As Exception
             SplashScreen.log.WriteToLog(ex, "PictureBoxSetup_Click")
         End Try

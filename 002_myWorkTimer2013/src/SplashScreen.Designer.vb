@@ -26,7 +26,7 @@ Partial NotInheritable Class SplashScreen
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SplashScreen))
         Me.SplashTimer = New System.Windows.Forms.Timer(Me.components)
         Me.NotifyIcon = New System.Windows.Forms.NotifyIcon(Me.components)
-        Me.NotiyIconContextMenuStrip = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.NotifyIconContextMenuStrip = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.AlwaysOnTopToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItemResetDisplayPos = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
@@ -46,7 +46,7 @@ Partial NotInheritable Class SplashScreen
         Me.TimerC = New System.Windows.Forms.Timer(Me.components)
         Me.TimerRefresh = New System.Windows.Forms.Timer(Me.components)
         Me.WebUpdater = New WebUpdate.WebUpdater()
-        Me.NotiyIconContextMenuStrip.SuspendLayout()
+        Me.NotifyIconContextMenuStrip.SuspendLayout()
         Me.SuspendLayout()
         '
         'SplashTimer
@@ -55,14 +55,14 @@ Partial NotInheritable Class SplashScreen
         '
         'NotifyIcon
         '
-        Me.NotifyIcon.ContextMenuStrip = Me.NotiyIconContextMenuStrip
+        Me.NotifyIcon.ContextMenuStrip = Me.NotifyIconContextMenuStrip
         resources.ApplyResources(Me.NotifyIcon, "NotifyIcon")
         '
-        'NotiyIconContextMenuStrip
+        'NotifyIconContextMenuStrip
         '
-        Me.NotiyIconContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AlwaysOnTopToolStripMenuItem, Me.ToolStripMenuItemResetDisplayPos, Me.ToolStripSeparator2, Me.ToolStripMenuItemConfig, Me.ToolStripSeparator1, Me.EditStartTimeToolStripMenuItem, Me.ToolStripMenuItemWTDetails, Me.ShowReportToolStripMenuItem, Me.ToolStripSeparator3, Me.CheckForUpdatesToolStripMenuItem, Me.HelpToolStripMenuItem, Me.AboutToolStripMenuItem, Me.ToolStripMenuItemExit})
-        Me.NotiyIconContextMenuStrip.Name = "NotiyIconContextMenuStrip"
-        resources.ApplyResources(Me.NotiyIconContextMenuStrip, "NotiyIconContextMenuStrip")
+        Me.NotifyIconContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AlwaysOnTopToolStripMenuItem, Me.ToolStripMenuItemResetDisplayPos, Me.ToolStripSeparator2, Me.ToolStripMenuItemConfig, Me.ToolStripSeparator1, Me.EditStartTimeToolStripMenuItem, Me.ToolStripMenuItemWTDetails, Me.ShowReportToolStripMenuItem, Me.ToolStripSeparator3, Me.CheckForUpdatesToolStripMenuItem, Me.HelpToolStripMenuItem, Me.AboutToolStripMenuItem, Me.ToolStripMenuItemExit})
+        Me.NotifyIconContextMenuStrip.Name = "NotifyIconContextMenuStrip"
+        resources.ApplyResources(Me.NotifyIconContextMenuStrip, "NotifyIconContextMenuStrip")
         '
         'AlwaysOnTopToolStripMenuItem
         '
@@ -173,13 +173,13 @@ Partial NotInheritable Class SplashScreen
         Me.Name = "SplashScreen"
         Me.ShowInTaskbar = False
         Me.TransparencyKey = System.Drawing.Color.White
-        Me.NotiyIconContextMenuStrip.ResumeLayout(False)
+        Me.NotifyIconContextMenuStrip.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub
     Friend WithEvents SplashTimer As System.Windows.Forms.Timer
     Friend WithEvents NotifyIcon As System.Windows.Forms.NotifyIcon
-    Friend WithEvents NotiyIconContextMenuStrip As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents NotifyIconContextMenuStrip As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ToolStripMenuItemConfig As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripMenuItemExit As System.Windows.Forms.ToolStripMenuItem

@@ -83,8 +83,8 @@ Public Class ShowCounterTests
     Public Sub SetupButtonOpensTheMenu()
         counter.Show()
         Raise(counter.PictureBoxSetup, "OnClick", EventArgs.Empty)
-        Dim shown As Boolean = splash.NotiyIconContextMenuStrip.Visible
-        splash.NotiyIconContextMenuStrip.Close()
+        Dim shown As Boolean = splash.NotifyIconContextMenuStrip.Visible
+        splash.NotifyIconContextMenuStrip.Close()
         counter.Hide()
         Assert.True(shown)
     End Sub
