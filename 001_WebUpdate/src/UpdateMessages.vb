@@ -435,8 +435,7 @@ Public Class UpdateMessages
         _props = _Type.GetProperties()
 
         For Each _info As PropertyInfo In _props
-            ' The lookup by name returns the same property as _info.
-            Dim _strVal As String = _Type.GetProperty(_info.Name).GetValue(Me, Nothing).ToString
+            Dim _strVal As String = _info.GetValue(Me, Nothing).ToString
             ' Element order follows reflection order. The readers match elements by name, so
             ' their order carries no meaning.
             Dim _n As XmlNode = Serializer.XML.Aid.ToNode(_strVal, _info.Name, doc)

@@ -58,9 +58,8 @@ Public Class UpdateEventArgs
     ''' <param name="result">Information ob eine neue Version verfügbar ist.</param>
     Public Sub New(ByVal result As UpdateSearchResult)
         MyBase.New()
-        ' Writes the implicit backing field of SearchResult directly; Release stays Nothing
-        ' until a caller sets it.
-        Me._SearchResult = result
+        ' Release stays Nothing until a caller sets it.
+        Me.SearchResult = result
     End Sub
 #End Region
 
@@ -92,9 +91,7 @@ Public Class VersionConverter
         ' GetStandardValuesExclusive returns False, any other text, such as a full version
         ' number, can still be typed.
         Dim values() As String = New String() {"System", "File", "1.0.0.0"}
-        Dim sCol As StandardValuesCollection = New StandardValuesCollection(values)
-
-        Return sCol
+        Return New StandardValuesCollection(values)
     End Function
 
     Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
@@ -113,9 +110,7 @@ Public Class IgnoredVersionConverter
         ' Same pattern as VersionConverter: "None" and the sample version are suggestions
         ' only, and free input stays allowed.
         Dim values() As String = New String() {"None", "1.0.0.0"}
-        Dim sCol As StandardValuesCollection = New StandardValuesCollection(values)
-
-        Return sCol
+        Return New StandardValuesCollection(values)
     End Function
 
     Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean

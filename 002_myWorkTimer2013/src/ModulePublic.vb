@@ -37,11 +37,10 @@ Module ModulePublic
     ''' </summary>
     Public Function GetRegistryValue(regKey As RegistryKey, subKey As String, valueName As String, ByVal DefaultResult As String) As String
         GetRegistryValue = DefaultResult
-        Dim rkey As RegistryKey = regKey
         Dim myRegKey As RegistryKey
         ' A null regKey or a denied open also falls through to the default.
         Try
-            myRegKey = rkey.OpenSubKey(subKey)
+            myRegKey = regKey.OpenSubKey(subKey)
             If myRegKey IsNot Nothing Then
                 Try
                     ' A missing value makes GetValue return Nothing, and ToString then throws, so
@@ -61,11 +60,10 @@ Module ModulePublic
     ''' </summary>
     Public Function SetRegistryValue(regKey As RegistryKey, subKey As String, valueName As String, value As String) As Boolean
         Try
-            Dim rkey As RegistryKey = regKey
-            Dim myRegKey As RegistryKey = rkey.OpenSubKey(subKey, True)
+            Dim myRegKey As RegistryKey = regKey.OpenSubKey(subKey, True)
             If myRegKey Is Nothing Then
                 ' A missing subkey is created, so a first write on a new install succeeds.
-                myRegKey = rkey.CreateSubKey(subKey, RegistryKeyPermissionCheck.ReadWriteSubTree)
+                myRegKey = regKey.CreateSubKey(subKey, RegistryKeyPermissionCheck.ReadWriteSubTree)
             End If
             If myRegKey IsNot Nothing Then
                 myRegKey.SetValue(valueName, value)
@@ -81,12 +79,10 @@ Module ModulePublic
     ''' delete registry value
     ''' </summary>
     Public Function DeleteRegistryValue(regKey As RegistryKey, subKey As String, valueName As String) As Boolean
-        Dim response As String = ""
-        Dim rkey As RegistryKey = regKey
         Dim myRegKey As RegistryKey
 
         Try
-            myRegKey = rkey.OpenSubKey(subKey, True)
+            myRegKey = regKey.OpenSubKey(subKey, True)
             If Not (myRegKey Is Nothing) Then
                 Dim ret As Boolean = True
                 Try
@@ -164,13 +160,13 @@ Module ModulePublic
         Try
             Dim SourceImg As New Bitmap(MySourceImage)
             Dim DestImg As New Bitmap(ToDestWidth, ImageHeight)
-            Dim GraIMG2 As Graphics = Graphics.FromImage(DestImg)
+            Dim DestGraphics As Graphics = Graphics.FromImage(DestImg)
             ' Crops one cell of a horizontal strip. For cells 20 px wide, cell 3 uses FromSourceX
             ' 60 and ToDestWidth 20.
-            Dim Src1 As New Rectangle(FromSourceX, 0, ToDestWidth, ImageHeight)
+            Dim Src As New Rectangle(FromSourceX, 0, ToDestWidth, ImageHeight)
             Dim Dst As New Rectangle(0, 0, ToDestWidth, ImageHeight)
-            GraIMG2.DrawImage(SourceImg, Dst, Src1, GraphicsUnit.Pixel)
-            GraIMG2.Dispose()
+            DestGraphics.DrawImage(SourceImg, Dst, Src, GraphicsUnit.Pixel)
+            DestGraphics.Dispose()
             SourceImg.Dispose()
             Return DestImg
         Catch ex As Exception

@@ -379,11 +379,11 @@ Public NotInheritable Class SplashScreen
     ''' </summary>
     Public Sub UpdateTaskIcon()
         Select Case myConfiguration.TaskIconID
-            Case "1"
+            Case 1
                 myTaskicon = {My.Resources.IcoStatus_yellow, My.Resources.IcoStatus_green, My.Resources.IcoStatus_red}
-            Case "0"
+            Case 0
                 myTaskicon = {My.Resources.IcoStatusBell_yellow, My.Resources.IcoStatusBell_green, My.Resources.IcoStatusBell_red}
-            Case "2"
+            Case 2
                 myTaskicon = {My.Resources.IcoStatusLED_yellow, My.Resources.IcoStatusLED_green, My.Resources.IcoStatusLED_red}
             Case Else
                 myTaskicon = {My.Resources.IcoStatusLED_yellow, My.Resources.IcoStatusLED_green, My.Resources.IcoStatusLED_red}
@@ -1185,10 +1185,10 @@ Public NotInheritable Class SplashScreen
         AboutBox.ShowDialog()
     End Sub
     ''' <summary>
-    ''' Only SearchResult 1 is recorded through MainConfig.SetUpdatetoReg.
+    ''' Only SearchResult Yes is recorded through MainConfig.SetUpdatetoReg.
     ''' </summary>
     Private Sub WebUpdater_SearchCompleted(ByVal sender As Object, ByVal e As WebUpdate.UpdateEventArgs) Handles WebUpdater.SearchCompleted
-        If e.SearchResult = 1 Then MainConfig.SetUpdatetoReg()
+        If e.SearchResult = WebUpdate.UpdateSearchResult.Yes Then MainConfig.SetUpdatetoReg()
     End Sub
     Private Sub WebUpdater_SearchStarted(ByVal sender As Object, ByVal e As WebUpdate.UpdateEventArgs) Handles WebUpdater.SearchStarted
 
@@ -1204,10 +1204,8 @@ Public NotInheritable Class SplashScreen
     Private Sub HelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem.Click
         Try
             Dim myHelpName As String
-            Dim myPath As String
 
             myHelpName = My.Resources.ResourcePublic.ResourceManager.GetString("HelpFile")
-            myPath = My.Application.Info.DirectoryPath
             myHelpName = My.Application.Info.DirectoryPath & "\help\" & myHelpName
             Process.Start(myHelpName)
         Catch ex As Exception

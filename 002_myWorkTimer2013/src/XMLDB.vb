@@ -12,7 +12,7 @@ Public Class XMLDB
         Try
 
             'speichern des Dateinamens
-            _myfilename = DBFileName
+            _MyFileName = DBFileName
 
             'Erstellen eines neuen DataSet
             Dim ds As DataSet
